@@ -262,11 +262,12 @@ Namespace [date]
                         If WeekHolidayInfo(i).WeekDay = wdn Then
                             d = CDate(mvarSolarMonth & "/" & 1 & "/" & mvarSolarYear)
                             ' DateDiff "ww" with Sunday first counts the Sundays after the 1st up
-                            ' to mvarDate. A 1st that is itself a Sunday is not counted, so the
-                            ' nth Sunday gives n - 1. Example: if May 1 is a Sunday, the second
-                            ' Sunday is May 8 with a count of 1. If May 1 is a Wednesday, it is
-                            ' May 12 with a count of 2.
-                            If DateDiff("ww", d, mvarDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) = IIf(d.DayOfWeek = System.DayOfWeek.Sunday, WeekHolidayInfo(i).WeekAtMonth - 1, WeekHolidayInfo(i).WeekAtMonth) Then WeekHoliday = WeekHolidayInfo(i).HolidayName
+                            ' to mvarDate. When the 1st falls on or before the holiday's weekday in
+                            ' its week, the first such weekday shares the 1st's week, so the nth
+                            ' gives n - 1; otherwise n. Example: if May 1 is a Sunday, the second
+                            ' Sunday is May 8 with a count of 1. If Nov 1 is a Wednesday, the fourth
+                            ' Thursday is Nov 23 with a count of 3; if it is a Friday, Nov 28 with 4.
+                            If DateDiff("ww", d, mvarDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) = IIf(Weekday(d, FirstDayOfWeek.Sunday) <= WeekHolidayInfo(i).WeekDay, WeekHolidayInfo(i).WeekAtMonth - 1, WeekHolidayInfo(i).WeekAtMonth) Then WeekHoliday = WeekHolidayInfo(i).HolidayName
                         End If
                     End If
                 Next
@@ -394,15 +395,15 @@ Namespace [date]
 
         '纪年：按帝王年号及建国年份表示
         Public Function CNEra(ByVal y As Integer) As String
-            ' Below 1874 no era applies and 未知 is returned.
-            If y < 1874 Then
+            ' Below 1875 no era applies and 未知 is returned.
+            If y < 1875 Then
                 CNEra = "未知"
             ElseIf y <= 1908 Then
                 CNEra = "清朝光绪"
-                If y = 1874 Then
+                If y = 1875 Then
                     CNEra = CNEra + "元年"
                 Else
-                    ' Year n of the era is y - 1874, with 1874 itself as 元年. For example, 1908
+                    ' Year n of the era is y - 1874, with 1875 itself as 元年. For example, 1908
                     ' gives 三十四年.
                     CNEra = CNEra + CNNumber(CStr(y - 1874)) + "年"
                 End If
@@ -503,11 +504,12 @@ Namespace [date]
                 ' ZWStr starts as Nothing, which Trim and Left treat as "", so m is empty on the
                 ' first pass.
                 m = Left(Trim(ZWStr), 1)
-                ' A zero is added only when the text so far does not already start with 零, 万 or 亿,
-                ' so runs of zeros collapse into one. Example: "105" builds 五, then 零五, then 一百零五.
+                ' A zero is added only when the text so far is not empty and does not already start
+                ' with 零, 万 or 亿, so runs of zeros collapse into one and none stands at the end.
+                ' Example: "105" builds 五, then 零五, then 一百零五; "100" builds 一百.
                 If DxsStr = "零" Then
                     Select Case m
-                        Case "零"
+                        Case "零", ""
                             ZWStr = ZWStr
                         Case "万"
                             ZWStr = ZWStr
@@ -772,6 +774,50 @@ Namespace [date]
             mvarSolarYear = Year(mvarDate)
             mvarSolarMonth = Month(mvarDate)
             mvarSolarDay = Day(mvarDate)
+        End Sub
+
+        '由公历日期计算农历日期
+        Public Sub SolarInitDate(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer)
+            mvarSolarYear = y
+            mvarSolarMonth = m
+            mvarSolarDay = d
+            Dim i As Integer, leap As Integer
+            Dim offset As Integer
+            Dim temp As Integer
+            ' mvarDate is midnight with no time part, as in LunarInitDate, for LunarTerm.
+            mvarDate = DateSerial(y, m, d)
+            ' offset counts the days after lunar 1900-1-1 (31 Jan 1900), so the date must lie
+            ' from 31 Jan 1900 to the end of lunar 2049.
+            offset = DateDiff("d", #1/31/1900#, mvarDate)
+            ' Whole lunar years come off first, from LunarYearDays.
+            i = 1900
+            temp = lYearDays(i)
+            Do While offset >= temp
+                offset = offset - temp
+                i = i + 1
+                temp = lYearDays(i)
+            Loop
+            mvarLunarYear = i
+            ' Then the months of that year, the leap month right after the regular month leap.
+            leap = leapMonth(mvarLunarYear)
+            mvarIsLeap = False
+            i = 1
+            Do
+                temp = lMonthDays(mvarLunarYear, i)
+                If offset < temp Then Exit Do
+                offset = offset - temp
+                If i = leap Then
+                    temp = leapDays(mvarLunarYear)
+                    If offset < temp Then
+                        mvarIsLeap = True
+                        Exit Do
+                    End If
+                    offset = offset - temp
+                End If
+                i = i + 1
+            Loop
+            mvarLunarMonth = i
+            mvarLunarDay = offset + 1
         End Sub
 #End Region
     End Class

@@ -132,6 +132,25 @@ Public Enum cdrTextFrames
     cdrStartAtThisFrame = 1
     cdrAllFrames = 2
 End Enum
+''' <summary>
+''' Only the members that this file names; their numbers are not known here, and no code here sends them.
+''' </summary>
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute("fbf4300f-d921-11d1-b806-00a0c90646a9", "Corel.Interop.CorelDRAW.cdrTextLanguage")> _
+Public Enum cdrTextLanguage
+    cdrLanguageNone
+End Enum
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute("fbf4300f-d921-11d1-b806-00a0c90646a9", "Corel.Interop.CorelDRAW.cdrTextType")> _
+Public Enum cdrTextType
+    cdrArtisticText
+End Enum
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute("fbf4300f-d921-11d1-b806-00a0c90646a9", "Corel.Interop.CorelDRAW.cdrTriState")> _
+Public Enum cdrTriState
+    cdrUndefined
+End Enum
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute("fbf4300f-d921-11d1-b806-00a0c90646a9", "Corel.Interop.CorelDRAW.cdrUnit")> _
+Public Enum cdrUnit
+    cdrInch
+End Enum
 #End Region
 #Region "Interfaces"
 ''' <summary>
@@ -322,5 +341,51 @@ Public Interface IDrawText
     ReadOnly Property Story() As TextRange
 End Interface
 
+''' <summary>
+''' The coclass interfaces: each carries the Guid of the IDraw interface it inherits.
+''' </summary>
+<Global.System.Runtime.InteropServices.ComImport()> _
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute()> _
+<Global.System.Runtime.InteropServices.Guid("398C0009-8583-4382-B9A1-4BDF347594AC")> _
+Public Interface Color
+    Inherits IDrawColor
+End Interface
+<Global.System.Runtime.InteropServices.ComImport()> _
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute()> _
+<Global.System.Runtime.InteropServices.Guid("398C0033-8583-4382-B9A1-4BDF347594AC")> _
+Public Interface Layer
+    Inherits IDrawLayer
+End Interface
+<Global.System.Runtime.InteropServices.ComImport()> _
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute()> _
+<Global.System.Runtime.InteropServices.Guid("398C0050-8583-4382-B9A1-4BDF347594AC")> _
+Public Interface Shape
+    Inherits IDrawShape
+End Interface
+<Global.System.Runtime.InteropServices.ComImport()> _
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute()> _
+<Global.System.Runtime.InteropServices.Guid("398C0051-8583-4382-B9A1-4BDF347594AC")> _
+Public Interface ShapeRange
+    Inherits IDrawShapeRange
+End Interface
+<Global.System.Runtime.InteropServices.ComImport()> _
+<Global.System.Runtime.InteropServices.TypeIdentifierAttribute()> _
+<Global.System.Runtime.InteropServices.Guid("398C005C-8583-4382-B9A1-4BDF347594AC")> _
+Public Interface Text
+    Inherits IDrawText
+End Interface
+''' <summary>
+''' This file holds no interface for these, so they stay empty and carry no Guid.
+''' </summary>
+Public Interface Page
+End Interface
+Public Interface Shapes
+End Interface
+Public Interface Outline
+End Interface
+Public Interface Fill
+End Interface
+Public Interface TextRange
+End Interface
 #End Region
 End Namespace
