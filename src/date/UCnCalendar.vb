@@ -307,7 +307,7 @@ Namespace [date]
                     ' This runs after the eve check, so a table entry for the same day would
                     ' replace 除夕.
                     For i = 0 To nm
-                        If LunarHolidayInfo(i).Month = mvarLunarMonth And LunarHolidayInfo(i).Day = mvarLunarDay Then
+                        If Not mvarIsLeap And LunarHolidayInfo(i).Month = mvarLunarMonth And LunarHolidayInfo(i).Day = mvarLunarDay Then
                             nd = LunarHolidayInfo(i).HolidayName
                             Exit For
                         End If
@@ -698,7 +698,7 @@ Namespace [date]
 
         '公历某年某月的天数
         Private Function SolarDays(ByVal y As Integer, ByVal m As Integer) As Integer
-            If y Mod 4 = 0 Then
+            If y Mod 4 = 0 And (y Mod 100 <> 0 Or y Mod 400 = 0) Then
                 If m = 2 Then
                     SolarDays = 29
                 Else

@@ -170,13 +170,13 @@ Public Interface IDrawColor
     <Global.System.Runtime.InteropServices.DispId(1610743820)> _
     Property CMYKCyan() As Integer
     <Global.System.Runtime.InteropServices.DispId(1610743822)> _
-    Property CMYKYellow() As Integer
+    Property CMYKMagenta() As Integer
     ''' <summary>
-    ''' Members appear in dispatch-ID order, so Yellow is declared before Magenta. CMYKAssign still
-    ''' takes its arguments as cyan, magenta, yellow, black.
+    ''' Members appear in dispatch-ID order, the same order as CMYKAssign's arguments: cyan,
+    ''' magenta, yellow, black.
     ''' </summary>
     <Global.System.Runtime.InteropServices.DispId(1610743824)> _
-    Property CMYKMagenta() As Integer
+    Property CMYKYellow() As Integer
     <Global.System.Runtime.InteropServices.DispId(1610743826)> _
     Property CMYKBlack() As Integer
     <Global.System.Runtime.InteropServices.DispId(1610743864)> _
