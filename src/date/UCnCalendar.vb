@@ -57,8 +57,8 @@ Namespace [date]
         Dim MonthName 'As Object
         '各个节气的时间
         Dim LunarTerminfo() As Date
-        Dim newname() As String
-        Dim newnamey() As String
+        Dim LunarDayNames() As String
+        Dim LunarMonthNames() As String
         Dim nStr1, nStr2
         '----------------------------------------------------------------------------
         Public Sub New()
@@ -84,22 +84,14 @@ Namespace [date]
             nStr1 = {"日", "一", "二", "三", "四", "五", "六", "七", "八", "九", "十"}
             nStr2 = {"初", "十", "廿", "卅", "　"}
             MonthName = {"JAN", "FEB", "MAR", "APR", "MAY", "JUN", "JUL", "AUG", "SEP", "OCT", "NOV", "DEC"}
-            Dim newname1() = {"*", "初一", "初二", "初三", "初四", "初五", _
+            LunarDayNames = {"*", "初一", "初二", "初三", "初四", "初五", _
                          "初六", "初七", "初八", "初九", "初十", "十一", _
                          "十二", "十三", "十四", "十五", "十六", "十七", _
                          "十八", "十九", "二十", "廿一", "廿二", "廿三", _
                          "廿四", "廿五", "廿六", "廿七", "廿八", "廿九", _
                          "三十"}
-            ReDim newname(30)
-            For i As Integer = 0 To 30
-                newname(i) = newname1(i)
-            Next
-            Dim newnamey1() = {"*", "正月", "二月", "三月", "四月", "五月", _
+            LunarMonthNames = {"*", "正月", "二月", "三月", "四月", "五月", _
                          "六月", "七月", "八月", "九月", "十月", "十一月", "十二月"}
-            ReDim newnamey(12)
-            For i As Integer = 0 To 12
-                newnamey(i) = newnamey1(i)
-            Next
             '公历每月节日数组
             Dim st1() = {1, 1, 1, "元旦", 2, 14, 0, "情人节", 3, 8, 0, "妇女节", _
                      3, 12, 0, "植树节", 5, 1, 1, "劳动节", 5, 4, 0, "青年节", _
@@ -341,8 +333,8 @@ Namespace [date]
 
         Public ReadOnly Property LunarDay() As String
             Get
-                ' newname(0) is a placeholder; valid lunar days are 1–30.
-                LunarDay = newname(mvarLunarDay)
+                ' LunarDayNames(0) is a placeholder; valid lunar days are 1–30.
+                LunarDay = LunarDayNames(mvarLunarDay)
             End Get
         End Property
 
@@ -350,7 +342,7 @@ Namespace [date]
             Get
                 ' A leap month gets the same name as the regular month, and IsLeap tells them
                 ' apart.
-                LunarMonth = newnamey(mvarLunarMonth)
+                LunarMonth = LunarMonthNames(mvarLunarMonth)
             End Get
         End Property
 
