@@ -680,8 +680,7 @@ Namespace [date]
         '农历某年闰哪个月，没有闰月返回0
         Private Function leapMonth(ByVal y As Integer) As Integer
             ' The low four bits hold the leap month number 1–12, or 0 when the year has none.
-            Dim lm As Integer = LunarInfo(y - 1900) And &HF
-            Return lm
+            Return LunarInfo(y - 1900) And &HF
         End Function
 
         '公历某年某月的天数
@@ -709,12 +708,10 @@ Namespace [date]
             mvarLunarDay = d
             Dim i As Integer, leap As Integer
             Dim offset As Integer = 0
-            Dim temp As Integer
             ' Whole lunar years 1900 to y-1 come from LunarYearDays, so y must be 1900–2049. The
             ' months of year y come from the bits of LunarInfo.
             For i = 1900 To y - 1
-                temp = LunarYearDays(i - 1900)
-                offset = offset + temp
+                offset = offset + LunarYearDays(i - 1900)
             Next
             leap = leapMonth(y)
             ' LeapFlag counts only when m is this year's leap month. For any other month it is
@@ -728,8 +725,7 @@ Namespace [date]
             ' regular months 1 to m-1.
             If m < leap Or leap = 0 Then
                 For i = 1 To m - 1
-                    temp = lMonthDays(y, i)
-                    offset = offset + temp
+                    offset = offset + lMonthDays(y, i)
                 Next
             Else
                 ' A regular month after the leap month must also skip the leap month, which
@@ -737,19 +733,16 @@ Namespace [date]
                 ' month is chosen.
                 If Not mvarIsLeap Then
                     For i = 1 To m - 1
-                        temp = lMonthDays(y, i)
-                        offset = offset + temp
+                        offset = offset + lMonthDays(y, i)
                     Next
                     If m > leap Then
-                        temp = leapDays(y)
-                        offset = offset + temp
+                        offset = offset + leapDays(y)
                     End If
                 Else
                     ' The leap month follows the regular month with the same number, so its offset
                     ' includes regular months 1 to m in full.
                     For i = 1 To m
-                        temp = lMonthDays(y, i)
-                        offset = offset + temp
+                        offset = offset + lMonthDays(y, i)
                     Next
                 End If
             End If
