@@ -1,5 +1,3 @@
-Imports [date].Customer
-
 Namespace [date]
 ''' <summary>
 ''' Holds one day cell. All four values are strings stored as set, with no parsing or checks. Like

@@ -240,7 +240,7 @@ Namespace [date]
         ''' </summary>
         Public ReadOnly Property WeekHoliday() As String
             Get
-                Dim i As Integer, nm As Integer, wdn As Integer, nd As Integer, d As Date
+                Dim i As Integer, nm As Integer, wdn As Integer, d As Date
                 nm = UBound(WeekHolidayInfo)
                 For i = 0 To nm
                     If WeekHolidayInfo(i).Month = mvarSolarMonth Then
@@ -353,7 +353,7 @@ Namespace [date]
             Get
                 ' DayOfWeek numbers Sunday as 0, one lower than the Weekday scale used by
                 ' WeekHoliday and CNWeekDayStr.
-                SolarWeekDay = CInt(mvarDate.DayOfWeek)
+                SolarWeekDay = mvarDate.DayOfWeek
             End Get
         End Property
 

@@ -1,5 +1,3 @@
-Imports [date].cudate
-
 Namespace [date]
 ''' <summary>
 ''' Holds the seven weekday column labels, XQ0 through XQ6, each a plain string stored without
